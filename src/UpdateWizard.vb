@@ -140,7 +140,7 @@ Public Class UpdateWizard
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         If Me._isNewUpdateAvailable Then
             showPanel_UpdateAvailable(Me._releaseInfo, Me._link)
-        Else
+        ElseIf e.Error Is Nothing Then
             showPanel_UpdateUnavailable()
         End If
     End Sub
@@ -238,7 +238,7 @@ Public Class UpdateWizard
         'Variable for appdataPath\APP\
         Dim fullAppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\" + _appName + "\"
         'Variable for the name of the new version
-        Dim newupdateversionname As String = _appName.Replace(" ", String.Empty) + "-" + _newVersion.Replace(".", String.Empty) + "\"
+        Dim newupdateversionname As String = _appName.Replace(" ", String.Empty) + "-" + _newVersion.Replace(".", String.Empty)
         'Variable for the download target inside appdataPath\APP\
         Dim fullappDataPath_newversion As String = fullAppDataPath + newupdateversionname
 
@@ -292,7 +292,7 @@ Public Class UpdateWizard
             Return reader.ReadToEnd
 
         Catch ex As Exception
-            ShowPanel_Error(ex.Message)
+            Me.Invoke(Sub() ShowPanel_Error(ex.Message))
         End Try
 
     End Function

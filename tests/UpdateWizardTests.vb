@@ -86,4 +86,37 @@ Public Class UpdateWizardTests
         wizard.Close()
     End Sub
 
+    <Fact>
+    Public Sub StartDownloadsTheInstallerIntoLocalAppDataAndCloses()
+        Dim installer = File.ReadAllBytes(GetType(UpdateWizardTests).Assembly.Location)
+        Dim target = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "My App", "MyApp-110")
+        File.Delete(target)
+        Dim files As New Dictionary(Of String, Byte()) From {{"/setup.exe", installer}}
+        Dim address = Serve(files)
+        files("/version.txt") = Encoding.UTF8.GetBytes("1.1.0`notes`" & address & "/setup.exe")
+        Dim wizard = Open("1.0.0", address & "/version.txt")
+        WaitUntil(Function() Find(wizard, "pnlUpdateAvailable").Visible)
+        CType(Find(wizard, "btnNext"), Button).PerformClick()
+        WaitUntil(Function() wizard.IsDisposed)
+        Assert.True(wizard.IsDisposed)
+        Assert.Equal(installer, File.ReadAllBytes(target))
+    End Sub
+
+    <Fact>
+    Public Sub UnreadableAddressShowsTheErrorPanelWithItsMessage()
+        Dim address = "http://127.0.0.1:1/version.txt"
+        Dim message As String = Nothing
+        Try
+            Call New WebClient().OpenRead(address)
+        Catch ex As WebException
+            message = ex.Message
+        End Try
+        Dim wizard = Open("1.0.0", address)
+        WaitUntil(Function() Find(wizard, "pnlError").Visible)
+        Assert.True(Find(wizard, "pnlError").Visible)
+        Assert.False(Find(wizard, "pnlUpdateUnavailable").Visible)
+        Assert.Equal(message, Find(wizard, "TextBox1").Text)
+        wizard.Close()
+    End Sub
+
 End Class
