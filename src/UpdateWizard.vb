@@ -130,7 +130,7 @@ Public Class UpdateWizard
                         'If the label has a type Label
                         If labels.GetType() Is GetType(Label) Then
                             'Replace every occurence of !newversion with the version number of the newest update
-                            labels.Text = labels.Text.Replace("!newversion", Me._newVersion)
+                            Me.Invoke(Sub() labels.Text = labels.Text.Replace("!newversion", Me._newVersion))
                         End If
                     Next
                 End If
@@ -138,10 +138,12 @@ Public Class UpdateWizard
         End If
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        If Me._isNewUpdateAvailable Then
+        If Me._isNewUpdateAvailable AndAlso e.Error Is Nothing Then
             showPanel_UpdateAvailable(Me._releaseInfo, Me._link)
         ElseIf e.Error Is Nothing Then
             showPanel_UpdateUnavailable()
+        Else
+            ShowPanel_Error(e.Error.Message)
         End If
     End Sub
 
@@ -287,12 +289,13 @@ Public Class UpdateWizard
         Try
             'read the raw file
             Dim cln = url
-            Dim req As New WebClient
-            Dim reader As New StreamReader(req.OpenRead(cln))
-            Return reader.ReadToEnd
+            Using req As New WebClient, reader As New StreamReader(req.OpenRead(cln))
+                Return reader.ReadToEnd
+            End Using
 
         Catch ex As Exception
             Me.Invoke(Sub() ShowPanel_Error(ex.Message))
+            Throw
         End Try
 
     End Function
@@ -303,10 +306,14 @@ Public Class UpdateWizard
         Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
         Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
         Dim percentage As Double = bytesIn / totalBytes * 100
-        Me.ProgressBar2.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then Me.ProgressBar2.Value = Integer.Parse(Math.Truncate(percentage).ToString())
     End Sub
     'Finished DOwnload
     Private Sub Client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error IsNot Nothing Then
+            ShowPanel_Error(e.Error.Message)
+            Return
+        End If
         Me.lblDownloadStatus.Text = "Download finished."
         Try
             Process.Start(_filepath)

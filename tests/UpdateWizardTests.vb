@@ -102,16 +102,27 @@ Public Class UpdateWizardTests
         Assert.Equal(installer, File.ReadAllBytes(target))
     End Sub
 
-    <Fact>
-    Public Sub UnreadableAddressShowsTheErrorPanelWithItsMessage()
-        Dim address = "http://127.0.0.1:1/version.txt"
-        Dim message As String = Nothing
-        Try
-            Call New WebClient().OpenRead(address)
-        Catch ex As WebException
-            message = ex.Message
-        End Try
-        Dim wizard = Open("1.0.0", address)
+    ' An unreadable update file (""), one without notes and link, or an unreadable installer link
+    ' each ends on the Error panel with the failure's message.
+    <Theory>
+    <InlineData("", False)>
+    <InlineData("1.2.0", False)>
+    <InlineData("1.2.0`notes`", True)>
+    Public Sub FailureShowsTheErrorPanelWithItsMessage(ByVal update As String, ByVal start As Boolean)
+        Dim unreadable = "http://127.0.0.1:1/setup.exe"
+        Dim message As String = New IndexOutOfRangeException().Message
+        If update = "" OrElse start Then
+            Try
+                Call New WebClient().OpenRead(unreadable)
+            Catch ex As WebException
+                message = ex.Message
+            End Try
+        End If
+        Dim wizard = Open("1.0.0", If(update = "", unreadable, ServeUpdate(update & If(start, unreadable, ""))))
+        If start Then
+            WaitUntil(Function() Find(wizard, "pnlUpdateAvailable").Visible)
+            CType(Find(wizard, "btnNext"), Button).PerformClick()
+        End If
         WaitUntil(Function() Find(wizard, "pnlError").Visible)
         Assert.True(Find(wizard, "pnlError").Visible)
         Assert.False(Find(wizard, "pnlUpdateUnavailable").Visible)
