@@ -138,12 +138,12 @@ Public Class UpdateWizard
         End If
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        If Me._isNewUpdateAvailable AndAlso e.Error Is Nothing Then
-            showPanel_UpdateAvailable(Me._releaseInfo, Me._link)
-        ElseIf e.Error Is Nothing Then
-            showPanel_UpdateUnavailable()
-        Else
+        If e.Error IsNot Nothing Then
             ShowPanel_Error(e.Error.Message)
+        ElseIf Me._isNewUpdateAvailable Then
+            showPanel_UpdateAvailable(Me._releaseInfo, Me._link)
+        Else
+            showPanel_UpdateUnavailable()
         End If
     End Sub
 
