@@ -86,29 +86,22 @@ Public Class UpdateWizard
         'let's sleep for 3 sec...
         Thread.Sleep(3000)
 
-        Dim tmp As List(Of String) = New List(Of String)
-        Dim rawLine As String
+        'the current version number and the address of the update file
+        Dim arguments As List(Of String) = e.Argument
 
-        'convert from object to list
-        tmp = e.Argument
+        Dim currentVersion As String = arguments(0)
+        Dim rawLine As String = setNewUpdateContent(arguments(1))
 
-        'wrap tmp(0), which contains the current version number
-        Dim xString0 As AssemblyVersionAttribute = New AssemblyVersionAttribute(tmp(0))
-        rawLine = setNewUpdateContent(tmp(1))
-
-        Dim x() As String = Nothing
-        Dim xString1 As AssemblyVersionAttribute = Nothing
-
-        x = rawLine.Split("`")
-        xString1 = New AssemblyVersionAttribute(x(0))
+        Dim updateInfo() As String = rawLine.Split("`")
+        Dim newVersion As String = updateInfo(0)
 
         Dim newVersionNumber As Version = Nothing
         Dim currentVersionNumber As Version = Nothing
         Dim isNotNewer As Boolean
-        If Version.TryParse(xString1.Version, newVersionNumber) AndAlso Version.TryParse(xString0.Version, currentVersionNumber) Then
+        If Version.TryParse(newVersion, newVersionNumber) AndAlso Version.TryParse(currentVersion, currentVersionNumber) Then
             isNotNewer = newVersionNumber <= currentVersionNumber
         Else
-            isNotNewer = xString1.Version <= xString0.Version
+            isNotNewer = newVersion <= currentVersion
         End If
 
         If isNotNewer Then
@@ -119,18 +112,18 @@ Public Class UpdateWizard
             Me._isNewUpdateAvailable = True
 
             'Update data
-            Me._newVersion = x(0)
-            Me._releaseInfo = x(1)
-            Me._link = x(2)
+            Me._newVersion = updateInfo(0)
+            Me._releaseInfo = updateInfo(1)
+            Me._link = updateInfo(2)
 
             'set control labels
             For Each ctrl As Control In Me.Controls
                 If TypeOf ctrl Is Panel Then
-                    For Each labels As Control In ctrl.Controls
+                    For Each lbl As Control In ctrl.Controls
                         'If the label has a type Label
-                        If labels.GetType() Is GetType(Label) Then
+                        If lbl.GetType() Is GetType(Label) Then
                             'Replace every occurence of !newversion with the version number of the newest update
-                            Me.Invoke(Sub() labels.Text = labels.Text.Replace("!newversion", Me._newVersion))
+                            Me.Invoke(Sub() lbl.Text = lbl.Text.Replace("!newversion", Me._newVersion))
                         End If
                     Next
                 End If
