@@ -90,7 +90,7 @@ Public Class UpdateWizard
         Dim arguments As List(Of String) = e.Argument
 
         Dim currentVersion As String = arguments(0)
-        Dim rawLine As String = setNewUpdateContent(arguments(1))
+        Dim rawLine As String = getNewUpdateContent(arguments(1))
 
         Dim updateInfo() As String = rawLine.Split("`")
         Dim newVersion As String = updateInfo(0)
@@ -278,11 +278,10 @@ Public Class UpdateWizard
 
     'DOWNLOAD UPDATE RELATED
     'Read the update information from the given address
-    Private Function setNewUpdateContent(ByVal url As String) As String
+    Private Function getNewUpdateContent(ByVal url As String) As String
         Try
             'read the raw file
-            Dim cln = url
-            Using req As New WebClient, reader As New StreamReader(req.OpenRead(cln))
+            Using req As New WebClient, reader As New StreamReader(req.OpenRead(url))
                 Return reader.ReadToEnd
             End Using
 
