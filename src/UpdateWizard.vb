@@ -295,10 +295,10 @@ Public Class UpdateWizard
     'Download Progress
     'Value changed
     Private Sub Client_DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
-        If totalBytes > 0 Then Me.ProgressBar2.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then Me.ProgressBar2.Value = CInt(Math.Truncate(percentage))
     End Sub
     'Finished DOwnload
     Private Sub Client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
