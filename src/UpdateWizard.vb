@@ -112,7 +112,7 @@ Public Class UpdateWizard
             Me._isNewUpdateAvailable = True
 
             'Update data
-            Me._newVersion = updateInfo(0)
+            Me._newVersion = newVersion
             Me._releaseInfo = updateInfo(1)
             Me._link = updateInfo(2)
 
