@@ -279,17 +279,10 @@ Public Class UpdateWizard
     'DOWNLOAD UPDATE RELATED
     'Read the update information from the given address
     Private Function getNewUpdateContent(ByVal url As String) As String
-        Try
-            'read the raw file
-            Using req As New WebClient, reader As New StreamReader(req.OpenRead(url))
-                Return reader.ReadToEnd
-            End Using
-
-        Catch ex As Exception
-            Me.Invoke(Sub() ShowPanel_Error(ex.Message))
-            Throw
-        End Try
-
+        'read the raw file; a failure reaches RunWorkerCompleted, which shows it
+        Using req As New WebClient, reader As New StreamReader(req.OpenRead(url))
+            Return reader.ReadToEnd
+        End Using
     End Function
 
     'Download Progress
